@@ -119,11 +119,23 @@ Partial Public Class Form1
     Private Color_Print As Boolean
     Private Click_On_PBX As Boolean
     Private Slimware_Signature As Boolean
-    Private Slimware_Signature_Overlay As Boolean
+    Private Talsaro_Signature_Overlay As Boolean
     Private Scale_Factor As Short
     Private Scale_Factor_Overlay As Short
     Private Decimal_Place As Integer
     Private Decimal_Place_Overlay As Integer
+
+    ''' <summary>
+    ''' The views that pbxSignature.Tag selects; the numbers are the ones the view buttons set.
+    ''' </summary>
+    Private Enum eSENSING_ELEMENTS_GROUP
+        SE_ALL = 1
+        SE_TOTAL = 2
+        SE_LR = 3
+        SE_RR = 4
+        SE_LF = 5
+        SE_RF = 6
+    End Enum
 
     ''' <summary>
     ''' The W alias is bound by Declare Unicode, so strings marshal as UTF-16. lpReturnedString is
