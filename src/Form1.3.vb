@@ -15,6 +15,11 @@ Partial Public Class Form1
             'Get the freaking arguments passed
             sArgs = Environment.GetCommandLineArgs()
 
+            OpenToolStripMenuItem1.Enabled = False
+            HideToolStripMenuItem1.Enabled = False
+            PrintToolStripMenuItem.Enabled = False
+            SaveAsToolStripMenuItem1.Enabled = False
+
             'check the first one and if it is more than 1 then we need to open it
 
             If sArgs.Length > 1 Then
@@ -22,13 +27,6 @@ Partial Public Class Form1
                 ' first real argument; any further arguments are ignored.
                 OpenProject(sArgs(1))
             End If
-
-            ' These stay disabled even after a file opened from the command line, because they are
-            ' set after OpenProject returns.
-            OpenToolStripMenuItem1.Enabled = False
-            HideToolStripMenuItem1.Enabled = False
-            PrintToolStripMenuItem.Enabled = False
-            SaveAsToolStripMenuItem1.Enabled = False
 
         Catch ex As Exception
             MsgBox(ex.ToString)

@@ -1388,11 +1388,11 @@ Partial Public Class Form1
                 localGraphicsControl.DrawString("RR", _
                                                        New Font("Arial", 11, FontStyle.Bold), _
                                                        Brushes.White, _
-                                                       New PointF(30, 220))
+                                                       New PointF(310, 10))
                 localGraphicsControl.DrawString("LF", _
                                                        New Font("Arial", 11, FontStyle.Bold), _
                                                        Brushes.White, _
-                                                       New PointF(310, 10))
+                                                       New PointF(30, 220))
                 localGraphicsControl.DrawString("RF", _
                                                        New Font("Arial", 11, FontStyle.Bold), _
                                                        Brushes.White, _

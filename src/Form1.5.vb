@@ -119,15 +119,16 @@ Partial Public Class Form1
 
                 Decimal_Place = returnSignature(4001)
                 ' Each capacity is two bytes with the high byte at the odd offset. The hex strings
-                ' are joined and parsed, e.g. "1" & "F4" gives 0x1F4 = 500.
+                ' are joined and parsed, the low byte kept at two digits, e.g. "1" & "04" gives
+                ' 0x104 = 260.
                 temp(0) = Hex(returnSignature(4021))
-                temp(2) = Hex(returnSignature(4020))
+                temp(2) = returnSignature(4020).ToString("X2")
                 temp(1) = Hex(returnSignature(4023))
-                temp(3) = Hex(returnSignature(4022))
+                temp(3) = returnSignature(4022).ToString("X2")
                 temp(5) = Hex(returnSignature(4031))
-                temp(7) = Hex(returnSignature(4030))
+                temp(7) = returnSignature(4030).ToString("X2")
                 temp(6) = Hex(returnSignature(4033))
-                temp(8) = Hex(returnSignature(4032))
+                temp(8) = returnSignature(4032).ToString("X2")
 
                 'Total Distance Scan
                 download_info(0) = 2
@@ -156,13 +157,13 @@ Partial Public Class Form1
 
                 Decimal_Place = returnSignature(4011)
                 temp(0) = Hex(returnSignature(4031))
-                temp(2) = Hex(returnSignature(4030))
+                temp(2) = returnSignature(4030).ToString("X2")
                 temp(1) = Hex(returnSignature(4033))
-                temp(3) = Hex(returnSignature(4032))
+                temp(3) = returnSignature(4032).ToString("X2")
                 temp(5) = Hex(returnSignature(4041))
-                temp(7) = Hex(returnSignature(4040))
+                temp(7) = returnSignature(4040).ToString("X2")
                 temp(6) = Hex(returnSignature(4043))
-                temp(8) = Hex(returnSignature(4042))
+                temp(8) = returnSignature(4042).ToString("X2")
 
                 'Total Distance Scan
                 download_info(0) = 12
@@ -345,13 +346,13 @@ Partial Public Class Form1
 
                 Decimal_Place_Overlay = OverlaySignature(4001)
                 temp(0) = Hex(OverlaySignature(4021))
-                temp(2) = Hex(OverlaySignature(4020))
+                temp(2) = OverlaySignature(4020).ToString("X2")
                 temp(1) = Hex(OverlaySignature(4023))
-                temp(3) = Hex(OverlaySignature(4022))
+                temp(3) = OverlaySignature(4022).ToString("X2")
                 temp(5) = Hex(OverlaySignature(4031))
-                temp(7) = Hex(OverlaySignature(4030))
+                temp(7) = OverlaySignature(4030).ToString("X2")
                 temp(6) = Hex(OverlaySignature(4033))
-                temp(8) = Hex(OverlaySignature(4032))
+                temp(8) = OverlaySignature(4032).ToString("X2")
 
                 'Total Distance Scan
                 download_info(0) = 4
@@ -364,13 +365,13 @@ Partial Public Class Form1
 
                 Decimal_Place_Overlay = OverlaySignature(4011)
                 temp(0) = Hex(OverlaySignature(4031))
-                temp(2) = Hex(OverlaySignature(4030))
+                temp(2) = OverlaySignature(4030).ToString("X2")
                 temp(1) = Hex(OverlaySignature(4033))
-                temp(3) = Hex(OverlaySignature(4032))
+                temp(3) = OverlaySignature(4032).ToString("X2")
                 temp(5) = Hex(OverlaySignature(4041))
-                temp(7) = Hex(OverlaySignature(4040))
+                temp(7) = OverlaySignature(4040).ToString("X2")
                 temp(6) = Hex(OverlaySignature(4043))
-                temp(8) = Hex(OverlaySignature(4042))
+                temp(8) = OverlaySignature(4042).ToString("X2")
 
                 'Total Distance Scan
                 download_info(0) = 14

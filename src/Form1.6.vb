@@ -126,67 +126,67 @@ Partial Public Class Form1
                             ' lie on top of it where they cross. The same y variables are reused
                             ' for the live curves, so the overlay has to be drawn before they are
                             ' recomputed.
-                            y6 = 630 - iOuterOverlayLRTonnage(i - 1) * (480 / Capacity(1))
-                            y7 = 630 - iOuterOverlayLRTonnage(i) * (480 / Capacity(1))
+                            y6 = 655 - iOuterOverlayLRTonnage(i - 1) * (480 / Capacity(1))
+                            y7 = 655 - iOuterOverlayLRTonnage(i) * (480 / Capacity(1))
 
-                            O4 = 630 - iOuterOverlayRRTonnage(i - 1) * (480 / Capacity(1))
-                            O5 = 630 - iOuterOverlayRRTonnage(i) * (480 / Capacity(1))
+                            O4 = 655 - iOuterOverlayRRTonnage(i - 1) * (480 / Capacity(1))
+                            O5 = 655 - iOuterOverlayRRTonnage(i) * (480 / Capacity(1))
 
-                            y18 = 630 - iOuterOverlayLFTonnage(i - 1) * (480 / Capacity(1))
-                            y19 = 630 - iOuterOverlayLFTonnage(i) * (480 / Capacity(1))
+                            y18 = 655 - iOuterOverlayLFTonnage(i - 1) * (480 / Capacity(1))
+                            y19 = 655 - iOuterOverlayLFTonnage(i) * (480 / Capacity(1))
 
-                            E4 = 630 - iOuterOverlayRFTonnage(i - 1) * (480 / Capacity(1))
-                            E5 = 630 - iOuterOverlayRFTonnage(i) * (480 / Capacity(1))
+                            E4 = 655 - iOuterOverlayRFTonnage(i - 1) * (480 / Capacity(1))
+                            E5 = 655 - iOuterOverlayRFTonnage(i) * (480 / Capacity(1))
 
-                            ' In the single views each sample advances x by 0.38955 units from an
-                            ' origin of 30. The first segment starts at 10 × 0.38955 + 30 ≈ 33.9.
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), y6, CSng((Temp + 1) * 389.55D / 1000 + 30), y7)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            ' In the single views each sample advances x by 3.8955 units from an
+                            ' origin of 30. The first segment starts at 10 × 3.8955 + 30 ≈ 69.
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
 
                         End If
 
-                        ' A corner value v maps to y = 630 − v × 480 / Capacity(1), so zero sits
-                        ' at 630 and full capacity sits 480 units higher. With Capacity(1) = 200
-                        ' that is 2.4 units per unit of tonnage, and a reading of 100 lands at 630
-                        ' − 240 = 390. Each y is an Integer, so the result is rounded to a whole
+                        ' A corner value v maps to y = 655 − v × 480 / Capacity(1), so zero sits
+                        ' at 655 and full capacity sits 480 units higher. With Capacity(1) = 200
+                        ' that is 2.4 units per unit of tonnage, and a reading of 100 lands at 655
+                        ' − 240 = 415. Each y is an Integer, so the result is rounded to a whole
                         ' unit.
-                        y6 = 630 - iOuterLRTonnage(i - 1) * (480 / Capacity(1))
-                        y7 = 630 - iOuterLRTonnage(i) * (480 / Capacity(1))
+                        y6 = 655 - iOuterLRTonnage(i - 1) * (480 / Capacity(1))
+                        y7 = 655 - iOuterLRTonnage(i) * (480 / Capacity(1))
 
-                        O4 = 630 - iOuterRRTonnage(i - 1) * (480 / Capacity(1))
-                        O5 = 630 - iOuterRRTonnage(i) * (480 / Capacity(1))
+                        O4 = 655 - iOuterRRTonnage(i - 1) * (480 / Capacity(1))
+                        O5 = 655 - iOuterRRTonnage(i) * (480 / Capacity(1))
 
-                        y18 = 630 - iOuterLFTonnage(i - 1) * (480 / Capacity(1))
-                        y19 = 630 - iOuterLFTonnage(i) * (480 / Capacity(1))
+                        y18 = 655 - iOuterLFTonnage(i - 1) * (480 / Capacity(1))
+                        y19 = 655 - iOuterLFTonnage(i) * (480 / Capacity(1))
 
-                        E4 = 630 - iOuterRFTonnage(i - 1) * (480 / Capacity(1))
-                        E5 = 630 - iOuterRFTonnage(i) * (480 / Capacity(1))
+                        E4 = 655 - iOuterRFTonnage(i - 1) * (480 / Capacity(1))
+                        E5 = 655 - iOuterRFTonnage(i) * (480 / Capacity(1))
 
                         ' With Color_Print off, every live corner is black, and only the gray
                         ' overlay and the red reference curve keep their own colours. In this view
                         ' the four corners then share one colour.
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 1000 + 30), y6, CSng((Temp + 1) * 389.55D / 1000 + 30), y7)
-                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
-                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
-                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), y6, CSng((Temp + 1) * 389.55D / 1000 + 30), y7)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
                         End If
 
                         ' The reference curve iCCM is scaled by the factor of the view it is drawn
                         ' in: Capacity(1) here and Capacity(0) in the total view, so one array
                         ' serves both scales. It is red in both colour modes and drawn last in
                         ' each step, so it stays on top of the corner curves.
-                        y22 = 630 - iCCM(i - 1) * (480 / Capacity(1))
-                        y23 = 630 - iCCM(i) * (480 / Capacity(1))
+                        y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
+                        y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
                         ' Temp steps once per sample, after every line for that sample, so all
                         ' curves of one sample share x positions.
@@ -236,24 +236,24 @@ Partial Public Class Form1
 
 
                         If bOverlay = True Then
-                            y22 = 630 - iOuterOverlayTotalTonnage(i - 1) * (1920 / Capacity(0))
-                            y23 = 630 - iOuterOverlayTotalTonnage(i) * (1920 / Capacity(0))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                            y22 = 655 - iOuterOverlayTotalTonnage(i - 1) * (1920 / Capacity(0))
+                            y23 = 655 - iOuterOverlayTotalTonnage(i) * (1920 / Capacity(0))
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
                         End If
 
-                        y22 = 630 - iOuterTotalTonnage(i - 1) * (1920 / Capacity(0))
-                        y23 = 630 - iOuterTotalTonnage(i) * (1920 / Capacity(0))
+                        y22 = 655 - iOuterTotalTonnage(i - 1) * (1920 / Capacity(0))
+                        y23 = 655 - iOuterTotalTonnage(i) * (1920 / Capacity(0))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Yellow, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                            g.DrawLine(Pens.Yellow, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
                         End If
 
-                        y22 = 630 - iCCM(i - 1) * (1920 / Capacity(0))
-                        y23 = 630 - iCCM(i) * (1920 / Capacity(0))
+                        y22 = 655 - iCCM(i - 1) * (1920 / Capacity(0))
+                        y23 = 655 - iCCM(i) * (1920 / Capacity(0))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
                         Temp = Temp + 1
 
@@ -270,15 +270,15 @@ Partial Public Class Form1
                         ' gray lines cover them where they cross.
                         For i = 36 To 284
 
-                            y0 = 630 - iOuterHighEnvLRTonnage(i - 1) * (1920 / Capacity(0))
-                            y1 = 630 - iOuterHighEnvLRTonnage(i) * (1920 / Capacity(0))
+                            y0 = 655 - iOuterHighEnvLRTonnage(i - 1) * (1920 / Capacity(0))
+                            y1 = 655 - iOuterHighEnvLRTonnage(i) * (1920 / Capacity(0))
 
-                            g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 1000 + 30), y0, CSng((Left_Env + 1) * 389.55D / 1000 + 30), y1)
+                            g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 100 + 30), y0, CSng((Left_Env + 1) * 389.55D / 100 + 30), y1)
 
-                            y10 = 630 - iOuterLowEnvLRTonnage(i - 1) * (1920 / Capacity(0))
-                            y11 = 630 - iOuterLowEnvLRTonnage(i) * (1920 / Capacity(0))
+                            y10 = 655 - iOuterLowEnvLRTonnage(i - 1) * (1920 / Capacity(0))
+                            y11 = 655 - iOuterLowEnvLRTonnage(i) * (1920 / Capacity(0))
 
-                            g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 1000 + 30), y10, CSng((Left_Env + 1) * 389.55D / 1000 + 30), y11)
+                            g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 100 + 30), y10, CSng((Left_Env + 1) * 389.55D / 100 + 30), y11)
 
                             Left_Env = Left_Env + 1
 
@@ -324,26 +324,26 @@ Partial Public Class Form1
                         'CHECK FOR OVERLAY
                         If bOverlay = True Then
 
-                            y6 = 630 - iOuterOverlayLRTonnage(i - 1) * (480 / Capacity(1))
-                            y7 = 630 - iOuterOverlayLRTonnage(i) * (480 / Capacity(1))
+                            y6 = 655 - iOuterOverlayLRTonnage(i - 1) * (480 / Capacity(1))
+                            y7 = 655 - iOuterOverlayLRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.Gray, CSng((Temp * 389.55D / 1000) + 30), y6, CSng(((Temp + 1) * 389.55D / 1000) + 30), y7)
+                            g.DrawLine(Pens.Gray, CSng((Temp * 389.55D / 100) + 30), y6, CSng(((Temp + 1) * 389.55D / 100) + 30), y7)
                         End If
 
-                        y6 = 630 - iOuterLRTonnage(i - 1) * (480 / Capacity(1))
-                        y7 = 630 - iOuterLRTonnage(i) * (480 / Capacity(1))
+                        y6 = 655 - iOuterLRTonnage(i - 1) * (480 / Capacity(1))
+                        y7 = 655 - iOuterLRTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 1000 + 30), y6, CSng((Temp + 1) * 389.55D / 1000 + 30), y7)
+                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), y6, CSng((Temp + 1) * 389.55D / 1000 + 30), y7)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
                         End If
 
 
-                        y22 = 630 - iCCM(i - 1) * (480 / Capacity(1))
-                        y23 = 630 - iCCM(i) * (480 / Capacity(1))
+                        y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
+                        y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
                         Temp = Temp + 1
                     Next i
@@ -358,15 +358,15 @@ Partial Public Class Form1
                         ' scale. Left_Env has not moved yet, so it lines up with the curve just
                         ' drawn.
                         For i = 36 To 284
-                            y2 = 630 - iOuterHighEnvLRTonnage(i - 1) * (480 / Capacity(1))
-                            y3 = 630 - iOuterHighEnvLRTonnage(i) * (480 / Capacity(1))
+                            y2 = 655 - iOuterHighEnvLRTonnage(i - 1) * (480 / Capacity(1))
+                            y3 = 655 - iOuterHighEnvLRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y3)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y3)
 
-                            y12 = 630 - iOuterLowEnvLRTonnage(i - 1) * (480 / Capacity(1))
-                            y13 = 630 - iOuterLowEnvLRTonnage(i) * (480 / Capacity(1))
+                            y12 = 655 - iOuterLowEnvLRTonnage(i - 1) * (480 / Capacity(1))
+                            y13 = 655 - iOuterLowEnvLRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y13)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y13)
 
                             Left_Env = Left_Env + 1
                         Next i
@@ -404,26 +404,26 @@ Partial Public Class Form1
 
                         If bOverlay = True Then
 
-                            O4 = 630 - iOuterOverlayRRTonnage(i - 1) * (480 / Capacity(1))
-                            O5 = 630 - iOuterOverlayRRTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
+                            O4 = 655 - iOuterOverlayRRTonnage(i - 1) * (480 / Capacity(1))
+                            O5 = 655 - iOuterOverlayRRTonnage(i) * (480 / Capacity(1))
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
 
                         End If
 
 
-                        O4 = 630 - iOuterRRTonnage(i - 1) * (480 / Capacity(1))
-                        O5 = 630 - iOuterRRTonnage(i) * (480 / Capacity(1))
+                        O4 = 655 - iOuterRRTonnage(i - 1) * (480 / Capacity(1))
+                        O5 = 655 - iOuterRRTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
+                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), O4, CSng((Temp + 1) * 389.55D / 1000 + 30), O5)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
                         End If
 
-                        y22 = 630 - iCCM(i - 1) * (480 / Capacity(1))
-                        y23 = 630 - iCCM(i) * (480 / Capacity(1))
+                        y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
+                        y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
 
                         Temp = Temp + 1
@@ -433,15 +433,15 @@ Partial Public Class Form1
 
                         For i = 36 To 284
 
-                            y2 = 630 - iOuterHighEnvRRTonnage(i - 1) * (480 / Capacity(1))
-                            y3 = 630 - iOuterHighEnvRRTonnage(i) * (480 / Capacity(1))
+                            y2 = 655 - iOuterHighEnvRRTonnage(i - 1) * (480 / Capacity(1))
+                            y3 = 655 - iOuterHighEnvRRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y3)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y3)
 
-                            y12 = 630 - iOuterLowEnvRRTonnage(i - 1) * (480 / Capacity(1))
-                            y13 = 630 - iOuterLowEnvRRTonnage(i) * (480 / Capacity(1))
+                            y12 = 655 - iOuterLowEnvRRTonnage(i - 1) * (480 / Capacity(1))
+                            y13 = 655 - iOuterLowEnvRRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y13)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y13)
 
                             Left_Env = Left_Env + 1
                         Next i
@@ -480,25 +480,25 @@ Partial Public Class Form1
 
                         If bOverlay = True Then
 
-                            y18 = 630 - iOuterOverlayLFTonnage(i - 1) * (480 / Capacity(1))
-                            y19 = 630 - iOuterOverlayLFTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
+                            y18 = 655 - iOuterOverlayLFTonnage(i - 1) * (480 / Capacity(1))
+                            y19 = 655 - iOuterOverlayLFTonnage(i) * (480 / Capacity(1))
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
 
                         End If
 
-                        y18 = 630 - iOuterLFTonnage(i - 1) * (480 / Capacity(1))
-                        y19 = 630 - iOuterLFTonnage(i) * (480 / Capacity(1))
+                        y18 = 655 - iOuterLFTonnage(i - 1) * (480 / Capacity(1))
+                        y19 = 655 - iOuterLFTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
+                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), y18, CSng((Temp + 1) * 389.55D / 1000 + 30), y19)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
                         End If
 
-                        y22 = 630 - iCCM(i - 1) * (480 / Capacity(1))
-                        y23 = 630 - iCCM(i) * (480 / Capacity(1))
+                        y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
+                        y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
                         Temp = Temp + 1
 
@@ -509,15 +509,15 @@ Partial Public Class Form1
 
                         For i = 36 To 284
 
-                            y2 = 630 - iOuterHighEnvLFTonnage(i - 1) * (480 / Capacity(1))
-                            y3 = 630 - iOuterHighEnvLFTonnage(i) * (480 / Capacity(1))
+                            y2 = 655 - iOuterHighEnvLFTonnage(i - 1) * (480 / Capacity(1))
+                            y3 = 655 - iOuterHighEnvLFTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y3)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y3)
 
-                            y12 = 630 - iOuterLowEnvLFTonnage(i - 1) * (480 / Capacity(1))
-                            y13 = 630 - iOuterLowEnvLFTonnage(i) * (480 / Capacity(1))
+                            y12 = 655 - iOuterLowEnvLFTonnage(i - 1) * (480 / Capacity(1))
+                            y13 = 655 - iOuterLowEnvLFTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y13)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y13)
 
                             Left_Env = Left_Env + 1
                         Next i
@@ -553,25 +553,25 @@ Partial Public Class Form1
 
                         If bOverlay = True Then
 
-                            E4 = 630 - iOuterOverlayRFTonnage(i - 1) * (480 / Capacity(1))
-                            E5 = 630 - iOuterOverlayRFTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            E4 = 655 - iOuterOverlayRFTonnage(i - 1) * (480 / Capacity(1))
+                            E5 = 655 - iOuterOverlayRFTonnage(i) * (480 / Capacity(1))
+                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
 
                         End If
 
-                        E4 = 630 - iOuterRFTonnage(i - 1) * (480 / Capacity(1))
-                        E5 = 630 - iOuterRFTonnage(i) * (480 / Capacity(1))
+                        E4 = 655 - iOuterRFTonnage(i - 1) * (480 / Capacity(1))
+                        E5 = 655 - iOuterRFTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 1000 + 30), E4, CSng((Temp + 1) * 389.55D / 1000 + 30), E5)
+                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
                         End If
 
-                        y22 = 630 - iCCM(i - 1) * (480 / Capacity(1))
-                        y23 = 630 - iCCM(i) * (480 / Capacity(1))
+                        y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
+                        y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 1000 + 30), y22, CSng((Temp + 1) * 389.55D / 1000 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
 
                         Temp = Temp + 1
                     Next i
@@ -580,15 +580,15 @@ Partial Public Class Form1
 
                         For i = 36 To 284
 
-                            y2 = 630 - iOuterHighEnvRFTonnage(i - 1) * (480 / Capacity(1))
-                            y3 = 630 - iOuterHighEnvRFTonnage(i) * (480 / Capacity(1))
+                            y2 = 655 - iOuterHighEnvRFTonnage(i - 1) * (480 / Capacity(1))
+                            y3 = 655 - iOuterHighEnvRFTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y3)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y2, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y3)
 
-                            y12 = 630 - iOuterLowEnvRFTonnage(i - 1) * (480 / Capacity(1))
-                            y13 = 630 - iOuterLowEnvRFTonnage(i) * (480 / Capacity(1))
+                            y12 = 655 - iOuterLowEnvRFTonnage(i - 1) * (480 / Capacity(1))
+                            y13 = 655 - iOuterLowEnvRFTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 1000) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 1000) + 30), y13)
+                            g.DrawLine(Pens.LightGray, CSng((Left_Env * 389.55D / 100) + 30), y12, CSng(((Left_Env + 1) * 389.55D / 100) + 30), y13)
 
                             Left_Env = Left_Env + 1
                         Next i
