@@ -319,8 +319,8 @@ Partial Public Class Form1
                     For loopindex = 36 To 284 Step 1
 
                         'draw the OUTER ENVELOPE
-                        iTop = Convert.ToInt32(330 - (iOuterHighEnvLRTonnage(loopindex - 1) * (960 / Capacity(0))))
-                        iBottom = Convert.ToInt32(330 - (iOuterHighEnvLRTonnage(loopindex) * (960 / Capacity(0))))
+                        iTop = Convert.ToInt32(330 - (iOuterHighEnvTotalTonnage(loopindex - 1) * (960 / Capacity(0))))
+                        iBottom = Convert.ToInt32(330 - (iOuterHighEnvTotalTonnage(loopindex) * (960 / Capacity(0))))
                         localGraphicsControl.DrawLine(Pens.White, _
                                                       Convert.ToSingle(count * 2.249D), _
                                                       Convert.ToSingle(iTop), _
@@ -329,8 +329,8 @@ Partial Public Class Form1
 
                         ' The low envelope is a second white chain over the same x positions as
                         ' the high one. Nothing joins or fills the space between them.
-                        iTop = Convert.ToInt32(330 - (iOuterLowEnvLRTonnage(loopindex - 1) * (960 / Capacity(0))))
-                        iBottom = Convert.ToInt32(330 - (iOuterLowEnvLRTonnage(loopindex) * (960 / Capacity(0))))
+                        iTop = Convert.ToInt32(330 - (iOuterLowEnvTotalTonnage(loopindex - 1) * (960 / Capacity(0))))
+                        iBottom = Convert.ToInt32(330 - (iOuterLowEnvTotalTonnage(loopindex) * (960 / Capacity(0))))
                         localGraphicsControl.DrawLine(Pens.White, _
                                                       Convert.ToSingle(count * 2.249D), _
                                                       Convert.ToSingle(iTop), _

@@ -139,14 +139,14 @@ Partial Public Class Form1
                 download_info(5) = 7
                 download_info(6) = 8
 
-                'LR Envelope Load
+                'High Envelope Load: total, LR, RR, LF, RF
                 download_info(12) = 4100
                 download_info(13) = 4101
                 download_info(14) = 4102
                 download_info(15) = 4103
                 download_info(16) = 4104
 
-                'LR Envelope Overlay
+                'Low Envelope Load: total, LR, RR, LF, RF
                 download_info(22) = 8196
                 download_info(23) = 8197
                 download_info(24) = 8198
@@ -174,14 +174,14 @@ Partial Public Class Form1
                 download_info(5) = 17
                 download_info(6) = 18
 
-                'LR Envelope Load
+                'High Envelope Load: total, LR, RR, LF, RF
                 download_info(12) = 4122
                 download_info(13) = 4123
                 download_info(14) = 4124
                 download_info(15) = 4125
                 download_info(16) = 4126
 
-                'LR Envelope Overlay
+                'Low Envelope Load: total, LR, RR, LF, RF
                 download_info(22) = 8230
                 download_info(23) = 8231
                 download_info(24) = 8232
@@ -227,13 +227,13 @@ Partial Public Class Form1
 
             If bEnvelope = True Then
 
-                iOuterHighEnvLRTonnage(35) = CInt(((returnSignature(download_info(12)) - 64) * FileCapacity(1)) / 128)
+                iOuterHighEnvTotalTonnage(35) = CInt(((returnSignature(download_info(12)) - 64) * FileCapacity(1)) / 128)
                 iOuterHighEnvLRTonnage(35) = CInt(((returnSignature(download_info(13)) - 64) * FileCapacity(1)) / 128)
                 iOuterHighEnvRRTonnage(35) = CInt(((returnSignature(download_info(14)) - 64) * FileCapacity(1)) / 128)
                 iOuterHighEnvLFTonnage(35) = CInt(((returnSignature(download_info(15)) - 64) * FileCapacity(1)) / 128)
                 iOuterHighEnvRFTonnage(35) = CInt(((returnSignature(download_info(16)) - 64) * FileCapacity(1)) / 128)
 
-                iOuterLowEnvLRTonnage(35) = CInt(((returnSignature(download_info(22)) - 64) * FileCapacity(1)) / 128)
+                iOuterLowEnvTotalTonnage(35) = CInt(((returnSignature(download_info(22)) - 64) * FileCapacity(1)) / 128)
                 iOuterLowEnvLRTonnage(35) = CInt(((returnSignature(download_info(23)) - 64) * FileCapacity(1)) / 128)
                 iOuterLowEnvRRTonnage(35) = CInt(((returnSignature(download_info(24)) - 64) * FileCapacity(1)) / 128)
                 iOuterLowEnvLFTonnage(35) = CInt(((returnSignature(download_info(25)) - 64) * FileCapacity(1)) / 128)
@@ -304,13 +304,13 @@ Partial Public Class Form1
                     download_info(25) = download_info(25) + 16
                     download_info(26) = download_info(26) + 16
 
-                    iOuterHighEnvLRTonnage(i) = CInt(((returnSignature(download_info(12)) - 64) * FileCapacity(1)) / 128)
+                    iOuterHighEnvTotalTonnage(i) = CInt(((returnSignature(download_info(12)) - 64) * FileCapacity(1)) / 128)
                     iOuterHighEnvLRTonnage(i) = CInt(((returnSignature(download_info(13)) - 64) * FileCapacity(1)) / 128)
                     iOuterHighEnvRRTonnage(i) = CInt(((returnSignature(download_info(14)) - 64) * FileCapacity(1)) / 128)
                     iOuterHighEnvLFTonnage(i) = CInt(((returnSignature(download_info(15)) - 64) * FileCapacity(1)) / 128)
                     iOuterHighEnvRFTonnage(i) = CInt(((returnSignature(download_info(16)) - 64) * FileCapacity(1)) / 128)
 
-                    iOuterLowEnvLRTonnage(i) = CInt(((returnSignature(download_info(22)) - 64) * FileCapacity(1)) / 128)
+                    iOuterLowEnvTotalTonnage(i) = CInt(((returnSignature(download_info(22)) - 64) * FileCapacity(1)) / 128)
                     iOuterLowEnvLRTonnage(i) = CInt(((returnSignature(download_info(23)) - 64) * FileCapacity(1)) / 128)
                     iOuterLowEnvRRTonnage(i) = CInt(((returnSignature(download_info(24)) - 64) * FileCapacity(1)) / 128)
                     iOuterLowEnvLFTonnage(i) = CInt(((returnSignature(download_info(25)) - 64) * FileCapacity(1)) / 128)

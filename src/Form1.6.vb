@@ -270,13 +270,13 @@ Partial Public Class Form1
                         ' gray lines cover them where they cross.
                         For i = 36 To 284
 
-                            y0 = 655 - iOuterHighEnvLRTonnage(i - 1) * (1920 / Capacity(0))
-                            y1 = 655 - iOuterHighEnvLRTonnage(i) * (1920 / Capacity(0))
+                            y0 = 655 - iOuterHighEnvTotalTonnage(i - 1) * (1920 / Capacity(0))
+                            y1 = 655 - iOuterHighEnvTotalTonnage(i) * (1920 / Capacity(0))
 
                             g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 100 + 30), y0, CSng((Left_Env + 1) * 389.55D / 100 + 30), y1)
 
-                            y10 = 655 - iOuterLowEnvLRTonnage(i - 1) * (1920 / Capacity(0))
-                            y11 = 655 - iOuterLowEnvLRTonnage(i) * (1920 / Capacity(0))
+                            y10 = 655 - iOuterLowEnvTotalTonnage(i - 1) * (1920 / Capacity(0))
+                            y11 = 655 - iOuterLowEnvTotalTonnage(i) * (1920 / Capacity(0))
 
                             g.DrawLine(Pens.LightGray, CSng(Left_Env * 389.55D / 100 + 30), y10, CSng((Left_Env + 1) * 389.55D / 100 + 30), y11)
 

@@ -93,10 +93,12 @@ Partial Public Class Form1
     ''' them converts with banker's rounding, and values outside the Integer range throw
     ''' OverflowException.
     ''' </summary>
+    Private iOuterHighEnvTotalTonnage(284) As Integer
     Private iOuterHighEnvLRTonnage(284) As Integer
     Private iOuterHighEnvRRTonnage(284) As Integer
     Private iOuterHighEnvLFTonnage(284) As Integer
     Private iOuterHighEnvRFTonnage(284) As Integer
+    Private iOuterLowEnvTotalTonnage(284) As Integer
     Private iOuterLowEnvLRTonnage(284) As Integer
     Private iOuterLowEnvRRTonnage(284) As Integer
     Private iOuterLowEnvLFTonnage(284) As Integer
