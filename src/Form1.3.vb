@@ -56,9 +56,8 @@ Partial Public Class Form1
                 bEnvelope = False
             End If
 
-            ' The match is case-sensitive and needs no dot, so "sws" and "SWS" match but "Sws"
-            ' does not.
-            If (FileName.EndsWith("sws") Or FileName.EndsWith("SWS")) Then
+            ' The match ignores case and needs the dot, so ".sws", ".SWS" and ".Sws" all match.
+            If FileName.EndsWith(".sws", StringComparison.OrdinalIgnoreCase) Then
                 Talsaro_Signature = True
             Else
                 Talsaro_Signature = False

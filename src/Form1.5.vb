@@ -21,9 +21,8 @@ Partial Public Class Form1
                 MsgBox("You must select a file", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "File Error")
             End If
 
-            ' The extension test is case-sensitive, so only all-lowercase or all-uppercase endings
-            ' are accepted.
-            If OpenFile.FileName.EndsWith("sws") Or OpenFile.FileName.EndsWith("SWS") Or OpenFile.FileName.EndsWith("sig") Or OpenFile.FileName.EndsWith("SIG") Then
+            ' The extension test ignores case, so ".sws", ".SWS" and ".Sws" are all accepted.
+            If OpenFile.FileName.EndsWith(".sws", StringComparison.OrdinalIgnoreCase) Or OpenFile.FileName.EndsWith(".sig", StringComparison.OrdinalIgnoreCase) Then
 
                 ' A file over 5000 bytes is treated as also holding high and low envelope records.
                 ' RecallSignature reads up to offset 12184 for 'sig' and 12218 for 'sws', so a
@@ -34,7 +33,7 @@ Partial Public Class Form1
                     bEnvelope = False
                 End If
 
-                If OpenFile.FileName.EndsWith("sws") Or OpenFile.FileName.EndsWith("SWS") Then
+                If OpenFile.FileName.EndsWith(".sws", StringComparison.OrdinalIgnoreCase) Then
                     Talsaro_Signature = True
                 Else
                     Talsaro_Signature = False
@@ -67,7 +66,7 @@ Partial Public Class Form1
                 MsgBox("You must select a file", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "File Error")
             End If
 
-            If OverlayFileName.EndsWith("sws") Or OverlayFileName.EndsWith("SWS") Then
+            If OverlayFileName.EndsWith(".sws", StringComparison.OrdinalIgnoreCase) Then
                 Talsaro_Signature_Overlay = True
             Else
                 Talsaro_Signature_Overlay = False
