@@ -37,16 +37,18 @@ Partial Public Class Form1
     Public Sub OpenProject(ByVal fileName_load As String)
         Try
             FileName = fileName_load
+
+            If FileName = "" Then
+                MsgBox("You must select a file", MsgBoxStyle.Exclamation, "File Error")
+                Exit Sub
+            End If
+
             FileInfo = My.Computer.FileSystem.GetFileInfo(FileName)
 
             Dim FileSize1 As Long
             ' FileLen throws when the file is missing, so the catch runs with FileName and
             ' FileInfo already changed but both flags still holding the previous file's values.
             FileSize1 = FileLen(FileName)
-
-            If FileName = "" Then
-                MsgBox("You must select a file", MsgBoxStyle.Exclamation, "File Error")
-            End If
 
             ' Size is in bytes and the limit is strict: a 5000-byte file counts as small, a
             ' 5001-byte file as an envelope.
