@@ -74,8 +74,6 @@ Partial Public Class Form1
 
 
             RecallOverlaySignature()
-            ' The detail labels only show overlay values once this flag is set.
-            bOverlay = True
             SignatureDetails()
             pbxSignature.Invalidate()
 
@@ -445,6 +443,9 @@ Partial Public Class Form1
                 End If
 
             Next
+            ' The detail labels only show overlay values once this flag is set, so a file that
+            ' fails to decode is not shown as an overlay.
+            bOverlay = True
             HideToolStripMenuItem1.Enabled = True
         Catch excpt As Exception
             MsgBox(excpt.ToString)
