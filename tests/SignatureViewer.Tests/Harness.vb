@@ -9,7 +9,8 @@ Imports System.Reflection
 ''' Signature bytes written by the file layout: a 16-byte record a degree from offset 2 (distance
 ''' x4, CCM, total, LR, RR, LF, RF), 'sws' 10 bytes later; capacities low byte first at 4020
 ''' (total) and 4022 (corner), decimal-place byte at 4001; over 5000 bytes, high envelopes from
-''' 4100 ('sws' 4122) and low envelopes from 8196 ('sws' 8230).
+''' 4100 ('sws' 4122) and low envelopes from 8196 ('sws' 8230), total first: high 100 and low 20
+''' for the total, 60 and 2 for each corner.
 ''' </summary>
 Friend Module Signatures
 
@@ -26,8 +27,8 @@ Friend Module Signatures
             Next
             If size > 5000 Then
                 For f = 0 To 4
-                    b(If(sws, 4122, 4100) + 16 * (d - 35) + f) = 64 + 60
-                    b(If(sws, 8230, 8196) + 16 * (d - 35) + f) = 64 + 2
+                    b(If(sws, 4122, 4100) + 16 * (d - 35) + f) = 64 + If(f = 0, 100, 60)
+                    b(If(sws, 8230, 8196) + 16 * (d - 35) + f) = 64 + If(f = 0, 20, 2)
                 Next
             End If
         Next

@@ -7,13 +7,7 @@ Public Class RuleTests
             s.Form.cmdLR.PerformClick()
             ' High envelope 60 and low envelope 2 lie on rows 218 and 326 of the LR view.
             Dim rows = {New Rectangle(100, 218, 400, 1), New Rectangle(100, 326, 400, 1)}
-            Dim envelope = Signature(sws:=True, size:=12300)
-            ' The first field of each envelope record is the total's: high 100 and low 20.
-            For d = 0 To 249
-                envelope(4122 + 16 * d) = 64 + 100
-                envelope(8230 + 16 * d) = 64 + 20
-            Next
-            s.Open(s.Write("envelope.sws", envelope))
+            s.Open(s.Write("envelope.sws", Signature(sws:=True, size:=12300)))
             Dim shown = s.Picture()
             Assert.All(rows, Sub(r) Assert.Equal(400, Session.Count(shown, Color.White, r)))
             ' The total view draws the total's envelopes, on rows 180 and 300 and not on the LR
