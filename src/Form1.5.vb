@@ -454,43 +454,43 @@ Partial Public Class Form1
     End Sub
 #End Region
 
-#Region "Print Button Clicks"
+#Region "View Button Clicks"
 
     ''' <summary>
     ''' The Tag value is the graph view number; setting it and invalidating makes the picture box
     ''' repaint in that view. Tag 0 also selects the two-panel mouse mapping in SignatureDetails.
     ''' </summary>
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCorner.Click
+    Private Sub cmdCorner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCorner.Click
 
         pbxSignature.Tag = 0
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click
+    Private Sub cmdAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click
 
         pbxSignature.Tag = 1
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTotal.Click
+    Private Sub cmdTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTotal.Click
 
         pbxSignature.Tag = 2
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLR.Click
+    Private Sub cmdLR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLR.Click
 
         pbxSignature.Tag = 3
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRR.Click
+    Private Sub cmdRR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRR.Click
 
         pbxSignature.Tag = 4
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLF.Click
+    Private Sub cmdLF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLF.Click
 
         pbxSignature.Tag = 5
         pbxSignature.Invalidate()
     End Sub
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRF.Click
+    Private Sub cmdRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRF.Click
 
         pbxSignature.Tag = 6
         pbxSignature.Invalidate()
