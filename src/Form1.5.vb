@@ -260,7 +260,7 @@ Partial Public Class Form1
                 If i < 75 Then
                     If Talsaro_Signature = False Then
                         iOuterTotalTonnage(i) = CDec(((returnSignature(644) - 64) * FileCapacity(1)) / 128)
-                        iOUterTotalTonnageDetail(i) = CDec(((returnSignature(644) - 64) * FileCapacity(0)) / 128)
+                        iOuterTotalTonnageDetail(i) = CDec(((returnSignature(644) - 64) * FileCapacity(0)) / 128)
                         iOuterLRTonnage(i) = CDec(((returnSignature(645) - 64) * FileCapacity(1)) / 128)
                         iOuterRRTonnage(i) = CDec(((returnSignature(646) - 64) * FileCapacity(1)) / 128)
                         iOuterLFTonnage(i) = CDec(((returnSignature(647) - 64) * FileCapacity(1)) / 128)
@@ -268,7 +268,7 @@ Partial Public Class Form1
 
                     Else
                         iOuterTotalTonnage(i) = CDec(((returnSignature(654) - 64) * FileCapacity(1)) / 128)
-                        iOUterTotalTonnageDetail(i) = CDec(((returnSignature(654) - 64) * FileCapacity(0)) / 128)
+                        iOuterTotalTonnageDetail(i) = CDec(((returnSignature(654) - 64) * FileCapacity(0)) / 128)
                         iOuterLRTonnage(i) = CDec(((returnSignature(655) - 64) * FileCapacity(1)) / 128)
                         iOuterRRTonnage(i) = CDec(((returnSignature(656) - 64) * FileCapacity(1)) / 128)
                         iOuterLFTonnage(i) = CDec(((returnSignature(657) - 64) * FileCapacity(1)) / 128)
@@ -276,7 +276,7 @@ Partial Public Class Form1
                     End If
                 Else
                     iOuterTotalTonnage(i) = CDec(((returnSignature(download_info(2)) - 64) * FileCapacity(1)) / 128)
-                    iOUterTotalTonnageDetail(i) = CDec(((returnSignature(download_info(2)) - 64) * FileCapacity(0)) / 128)
+                    iOuterTotalTonnageDetail(i) = CDec(((returnSignature(download_info(2)) - 64) * FileCapacity(0)) / 128)
                     iOuterLRTonnage(i) = CDec(((returnSignature(download_info(3)) - 64) * FileCapacity(1)) / 128)
                     iOuterRRTonnage(i) = CDec(((returnSignature(download_info(4)) - 64) * FileCapacity(1)) / 128)
                     iOuterLFTonnage(i) = CDec(((returnSignature(download_info(5)) - 64) * FileCapacity(1)) / 128)
@@ -567,7 +567,7 @@ Partial Public Class Form1
         lblDeg_0.Text = Degree.ToString
 
         lblDist_Total.Text = iDistance(Degree).ToString
-        lblLoad_Total.Text = (Math.Round(iOUterTotalTonnageDetail(Degree), 1)).ToString
+        lblLoad_Total.Text = (Math.Round(iOuterTotalTonnageDetail(Degree), 1)).ToString
         lblCCM_Total.Text = iCCM_Total(Degree).ToString
 
         lblDeg_LR.Text = Degree.ToString

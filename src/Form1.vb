@@ -64,7 +64,7 @@ Partial Public Class Form1
     ''' loops should stay within 0 to 284.
     ''' </summary>
     Private iOuterTotalTonnage(284) As Decimal
-    Private iOUterTotalTonnageDetail(284) As Decimal
+    Private iOuterTotalTonnageDetail(284) As Decimal
     Private iOuterLRTonnage(284) As Decimal
     Private iOuterRRTonnage(284) As Decimal
     Private iOuterLFTonnage(284) As Decimal
