@@ -30,7 +30,7 @@ Partial Public Class Form1
         Me.lblDeg_LF = New System.Windows.Forms.Label
         Me.lblDeg_RR = New System.Windows.Forms.Label
         Me.lblDeg_LR = New System.Windows.Forms.Label
-        Me.lblDeg_0 = New System.Windows.Forms.Label
+        Me.lblDeg_Total = New System.Windows.Forms.Label
         Me.lblCCM = New System.Windows.Forms.Label
         Me.lblLoad = New System.Windows.Forms.Label
         Me.lblDist = New System.Windows.Forms.Label
@@ -181,7 +181,7 @@ Partial Public Class Form1
         Me.tblSignatureDetail.Controls.Add(Me.lblDeg_LF, 1, 4)
         Me.tblSignatureDetail.Controls.Add(Me.lblDeg_RR, 1, 3)
         Me.tblSignatureDetail.Controls.Add(Me.lblDeg_LR, 1, 2)
-        Me.tblSignatureDetail.Controls.Add(Me.lblDeg_0, 1, 1)
+        Me.tblSignatureDetail.Controls.Add(Me.lblDeg_Total, 1, 1)
         Me.tblSignatureDetail.Controls.Add(Me.lblCCM, 4, 0)
         Me.tblSignatureDetail.Controls.Add(Me.lblLoad, 3, 0)
         Me.tblSignatureDetail.Controls.Add(Me.lblDist, 2, 0)
@@ -420,17 +420,17 @@ Partial Public Class Form1
         Me.lblDeg_LR.Text = "180"
         Me.lblDeg_LR.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'lblDeg_0
+        'lblDeg_Total
         '
-        Me.lblDeg_0.AutoSize = True
-        Me.lblDeg_0.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.lblDeg_0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDeg_0.Location = New System.Drawing.Point(57, 30)
-        Me.lblDeg_0.Name = "lblDeg_0"
-        Me.lblDeg_0.Size = New System.Drawing.Size(40, 24)
-        Me.lblDeg_0.TabIndex = 9
-        Me.lblDeg_0.Text = "180"
-        Me.lblDeg_0.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblDeg_Total.AutoSize = True
+        Me.lblDeg_Total.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblDeg_Total.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeg_Total.Location = New System.Drawing.Point(57, 30)
+        Me.lblDeg_Total.Name = "lblDeg_Total"
+        Me.lblDeg_Total.Size = New System.Drawing.Size(40, 24)
+        Me.lblDeg_Total.TabIndex = 9
+        Me.lblDeg_Total.Text = "180"
+        Me.lblDeg_Total.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblCCM
         '

@@ -564,7 +564,7 @@ Partial Public Class Form1
             Degree = 284
         End If
 
-        lblDeg_0.Text = Degree.ToString
+        lblDeg_Total.Text = Degree.ToString
 
         lblDist_Total.Text = iDistance(Degree).ToString
         lblLoad_Total.Text = (Math.Round(iOuterTotalTonnageDetail(Degree), 1)).ToString

@@ -23,7 +23,7 @@ Partial Class Form1
     Friend WithEvents lblDeg_LF As System.Windows.Forms.Label
     Friend WithEvents lblDeg_RR As System.Windows.Forms.Label
     Friend WithEvents lblDeg_LR As System.Windows.Forms.Label
-    Friend WithEvents lblDeg_0 As System.Windows.Forms.Label
+    Friend WithEvents lblDeg_Total As System.Windows.Forms.Label
     Friend WithEvents lblCCM As System.Windows.Forms.Label
     Friend WithEvents lblLoad As System.Windows.Forms.Label
     Friend WithEvents lblDist As System.Windows.Forms.Label

@@ -7,7 +7,7 @@ Public Class JobTests
     Public Sub StartWithFileArgumentShowsDegree180AndEnablesTheMenus()
         Using s As New Session(Signature())
             Dim f = s.Form
-            Assert.Equal({"180", "31", "100", "100"}, {f.lblDeg_0.Text, f.lblDist_Total.Text, f.lblLoad_Total.Text, f.lblCCM_Total.Text})
+            Assert.Equal({"180", "31", "100", "100"}, {f.lblDeg_Total.Text, f.lblDist_Total.Text, f.lblLoad_Total.Text, f.lblCCM_Total.Text})
             Assert.Equal({"10", "20", "30", "40", "20"}, {f.lblLoad_LR.Text, f.lblLoad_RR.Text, f.lblLoad_LF.Text, f.lblLoad_RF.Text, f.lblCCM_LR.Text})
             Assert.True(f.PrintToolStripMenuItem.Enabled And f.SaveAsToolStripMenuItem1.Enabled And f.OpenToolStripMenuItem1.Enabled)
             Assert.Empty(s.Boxes)
@@ -116,7 +116,7 @@ Public Class JobTests
             Dim f = s.Form
             s.Scroll(203)
             Assert.Equal({"203", "4", "15", "55", "13", "23", "33", "43", "11"}, _
-                         {f.lblDeg_0.Text, f.lblDist_Total.Text, f.lblLoad_Total.Text, f.lblCCM_Total.Text, _
+                         {f.lblDeg_Total.Text, f.lblDist_Total.Text, f.lblLoad_Total.Text, f.lblCCM_Total.Text, _
                           f.lblLoad_LR.Text, f.lblLoad_RR.Text, f.lblLoad_LF.Text, f.lblLoad_RF.Text, f.lblCCM_LF.Text})
             Assert.True(f.cmdExitDetailScan.Enabled)
             f.cmdExitDetailScan.PerformClick()

@@ -46,7 +46,7 @@ Public Class RuleTests
             s.OpenOverlay(s.Write("over.sig", Signature()))
             s.Scroll(50)
             Assert.Equal({"50", "1", "18", "175", "15", "45", "15"}, _
-                         {f.lblDeg_0.Text, f.lblDist_LR.Text, f.lblCCM_LR.Text, f.lblLoad_Total.Text, f.lblLoad_LR.Text, f.lblLoad_RF.Text, f.lblOLoad_LR.Text})
+                         {f.lblDeg_Total.Text, f.lblDist_LR.Text, f.lblCCM_LR.Text, f.lblLoad_Total.Text, f.lblLoad_LR.Text, f.lblLoad_RF.Text, f.lblOLoad_LR.Text})
         End Using
     End Sub
 
@@ -56,7 +56,7 @@ Public Class RuleTests
             Dim f = s.Form
             Cursor.Position = New Point(f.Left + f.pbxSignature.Left + 10, f.Top + f.pbxSignature.Top + 100)
             Session.Raise(f.pbxSignature, "OnClick", EventArgs.Empty)
-            Assert.Equal({"35", "36", "0", "35"}, {f.lblDeg_0.Text, f.lblDist_LR.Text, f.lblLoad_LR.Text, CStr(f.HScrollBar1.Value)})
+            Assert.Equal({"35", "36", "0", "35"}, {f.lblDeg_Total.Text, f.lblDist_LR.Text, f.lblLoad_LR.Text, CStr(f.HScrollBar1.Value)})
             Assert.True(f.cmdExitDetailScan.Enabled)
         End Using
     End Sub
