@@ -467,32 +467,32 @@ Partial Public Class Form1
     End Sub
     Private Sub cmdAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAll.Click
 
-        pbxSignature.Tag = 1
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_ALL
         pbxSignature.Invalidate()
     End Sub
     Private Sub cmdTotal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTotal.Click
 
-        pbxSignature.Tag = 2
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_TOTAL
         pbxSignature.Invalidate()
     End Sub
     Private Sub cmdLR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLR.Click
 
-        pbxSignature.Tag = 3
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_LR
         pbxSignature.Invalidate()
     End Sub
     Private Sub cmdRR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRR.Click
 
-        pbxSignature.Tag = 4
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_RR
         pbxSignature.Invalidate()
     End Sub
     Private Sub cmdLF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLF.Click
 
-        pbxSignature.Tag = 5
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_LF
         pbxSignature.Invalidate()
     End Sub
     Private Sub cmdRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRF.Click
 
-        pbxSignature.Tag = 6
+        pbxSignature.Tag = eSENSING_ELEMENTS_GROUP.SE_RF
         pbxSignature.Invalidate()
     End Sub
 #End Region

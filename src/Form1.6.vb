@@ -87,7 +87,7 @@ Partial Public Class Form1
                 ' Case 1 draws all four corners on one shared set of axes, each in its own colour,
                 ' together with the overlay and the reference curve. It draws no envelope,
                 ' whatever bEnvelope says.
-                Case 1
+                Case eSENSING_ELEMENTS_GROUP.SE_ALL
 
                     'FILLING OUT THE GRAPH:
 
@@ -212,7 +212,7 @@ Partial Public Class Form1
                 ' The total view scales by Capacity(0) where the corners use Capacity(1). With the
                 ' default 800, 1920 / 800 gives 2.4 units per unit of tonnage, the same scale as a
                 ' corner at its default 200.
-                Case 2  'Total Tonnage
+                Case eSENSING_ELEMENTS_GROUP.SE_TOTAL  'Total Tonnage
 
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)
@@ -301,7 +301,7 @@ Partial Public Class Form1
                 ' Cases 3 to 6 repeat the Case 1 layout for one corner each and keep that corner's
                 ' Case 1 colour (Violet LR, Cyan RR, DodgerBlue LF, LimeGreen RF). A corner
                 ' therefore looks the same in every view.
-                Case 3  'LR LOADS
+                Case eSENSING_ELEMENTS_GROUP.SE_LR  'LR LOADS
 
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)
@@ -383,7 +383,7 @@ Partial Public Class Form1
 
                     g.DrawString("Corner: LR - Time: " & FileInfo.CreationTime.ToString & " - Filename: " & FileName, New Font("Arial", 12), Brushes.Black, New PointF(100, 25))
 
-                Case 4  'RR Loads
+                Case eSENSING_ELEMENTS_GROUP.SE_RR  'RR Loads
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)
 
@@ -458,7 +458,7 @@ Partial Public Class Form1
                     g.DrawString("Corner: RR - Time: " & FileInfo.CreationTime.ToString & " - Filename: " & FileName, New Font("Arial", 12), Brushes.Black, New PointF(100, 25))
 
 
-                Case 5  'LF Loads
+                Case eSENSING_ELEMENTS_GROUP.SE_LF  'LF Loads
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)
 
@@ -531,7 +531,7 @@ Partial Public Class Form1
 
                     g.DrawString("Corner: LF - Time: " & FileInfo.CreationTime.ToString & " - Filename: " & FileName, New Font("Arial", 12), Brushes.Black, New PointF(100, 25))
 
-                Case 6  'RF Loads
+                Case eSENSING_ELEMENTS_GROUP.SE_RF  'RF Loads
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)
 
