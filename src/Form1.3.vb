@@ -45,14 +45,11 @@ Partial Public Class Form1
 
             FileInfo = My.Computer.FileSystem.GetFileInfo(FileName)
 
-            Dim FileSize1 As Long
             ' FileLen throws when the file is missing, so the catch runs with FileName and
             ' FileInfo already changed but both flags still holding the previous file's values.
-            FileSize1 = FileLen(FileName)
-
             ' Size is in bytes and the limit is strict: a 5000-byte file counts as small, a
             ' 5001-byte file as an envelope.
-            If FileSize1 > 5000 Then
+            If FileLen(FileName) > 5000 Then
                 bEnvelope = True
             Else
                 bEnvelope = False

@@ -15,13 +15,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
-        Dim myresult As DialogResult
-
-
-        myresult = PrintDialog1.ShowDialog()
-
-
-        If (myresult = System.Windows.Forms.DialogResult.OK) Then
+        If (PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
             ' Landscape is set again on every print, after the user confirms the dialog, so
             ' cancelling leaves the document's page settings unchanged.
