@@ -61,11 +61,11 @@ Partial Public Class Form1
         Dim Y20_LOW, Y21_LOW As Integer
         Dim Y22_LOW, Y23_LOW As Integer
 
-        ' Temp and Left_Env are the x positions, counted in samples, for the curve loop and the
-        ' envelope loop. They are kept apart because Temp has already advanced 249 steps when an
-        ' envelope loop begins. Left_Env restarts from the same start, so both sets of lines share
-        ' x positions. Both start at 10 here, and print-all resets them to 21.
-        Dim Temp As Decimal = 10
+        ' Left_Curve and Left_Env are the x positions, counted in samples, for the curve loop and
+        ' the envelope loop. They are kept apart because Left_Curve has already advanced 249 steps
+        ' when an envelope loop begins. Left_Env restarts from the same start, so both sets of lines
+        ' share x positions. Both start at 10 here, and print-all resets them to 21.
+        Dim Left_Curve As Decimal = 10
         Dim Left_Env As Decimal = 10
 
         Try
@@ -140,10 +140,10 @@ Partial Public Class Form1
 
                             ' In the single views each sample advances x by 3.8955 units from an
                             ' origin of 30. The first segment starts at 10 × 3.8955 + 30 ≈ 69.
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), y6, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
 
                         End If
 
@@ -168,15 +168,15 @@ Partial Public Class Form1
                         ' overlay and the red reference curve keep their own colours. In this view
                         ' the four corners then share one colour.
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
-                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
-                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
-                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.Violet, CSng(Left_Curve * 389.55D / 100 + 30), y6, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Cyan, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.DodgerBlue, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.LimeGreen, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), y6, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
                         End If
 
                         ' The reference curve iCCM is scaled by the factor of the view it is drawn
@@ -186,11 +186,11 @@ Partial Public Class Form1
                         y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
                         y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
-                        ' Temp steps once per sample, after every line for that sample, so all
+                        ' Left_Curve steps once per sample, after every line for that sample, so all
                         ' curves of one sample share x positions.
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
 
                     Next i
 
@@ -238,24 +238,24 @@ Partial Public Class Form1
                         If bOverlay = True Then
                             y22 = 655 - iOuterOverlayTotalTonnage(i - 1) * (1920 / Capacity(0))
                             y23 = 655 - iOuterOverlayTotalTonnage(i) * (1920 / Capacity(0))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
                         End If
 
                         y22 = 655 - iOuterTotalTonnage(i - 1) * (1920 / Capacity(0))
                         y23 = 655 - iOuterTotalTonnage(i) * (1920 / Capacity(0))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Yellow, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                            g.DrawLine(Pens.Yellow, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
                         End If
 
                         y22 = 655 - iCCM(i - 1) * (1920 / Capacity(0))
                         y23 = 655 - iCCM(i) * (1920 / Capacity(0))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
 
                     Next i
 
@@ -327,25 +327,25 @@ Partial Public Class Form1
                             y6 = 655 - iOuterOverlayLRTonnage(i - 1) * (480 / Capacity(1))
                             y7 = 655 - iOuterOverlayLRTonnage(i) * (480 / Capacity(1))
 
-                            g.DrawLine(Pens.Gray, CSng((Temp * 389.55D / 100) + 30), y6, CSng(((Temp + 1) * 389.55D / 100) + 30), y7)
+                            g.DrawLine(Pens.Gray, CSng((Left_Curve * 389.55D / 100) + 30), y6, CSng(((Left_Curve + 1) * 389.55D / 100) + 30), y7)
                         End If
 
                         y6 = 655 - iOuterLRTonnage(i - 1) * (480 / Capacity(1))
                         y7 = 655 - iOuterLRTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Violet, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Violet, CSng(Left_Curve * 389.55D / 100 + 30), y6, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y7)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y6, CSng((Temp + 1) * 389.55D / 100 + 30), y7)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), y6, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y7)
                         End If
 
 
                         y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
                         y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
                     Next i
 
                     'WHAT IS ENVELOPE AND WHAT DOES IT DO.. HOW IS IT CREATED?
@@ -406,7 +406,7 @@ Partial Public Class Form1
 
                             O4 = 655 - iOuterOverlayRRTonnage(i - 1) * (480 / Capacity(1))
                             O5 = 655 - iOuterOverlayRRTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
 
                         End If
 
@@ -415,18 +415,18 @@ Partial Public Class Form1
                         O5 = 655 - iOuterRRTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Cyan, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Cyan, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), O4, CSng((Temp + 1) * 389.55D / 100 + 30), O5)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), O4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), O5)
                         End If
 
                         y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
                         y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
                     Next i
 
                     If bEnvelope = True Then
@@ -482,7 +482,7 @@ Partial Public Class Form1
 
                             y18 = 655 - iOuterOverlayLFTonnage(i - 1) * (480 / Capacity(1))
                             y19 = 655 - iOuterOverlayLFTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
 
                         End If
 
@@ -490,17 +490,17 @@ Partial Public Class Form1
                         y19 = 655 - iOuterLFTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.DodgerBlue, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), y18, CSng((Temp + 1) * 389.55D / 100 + 30), y19)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), y18, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y19)
                         End If
 
                         y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
                         y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
 
                     Next i
 
@@ -555,7 +555,7 @@ Partial Public Class Form1
 
                             E4 = 655 - iOuterOverlayRFTonnage(i - 1) * (480 / Capacity(1))
                             E5 = 655 - iOuterOverlayRFTonnage(i) * (480 / Capacity(1))
-                            g.DrawLine(Pens.Gray, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
 
                         End If
 
@@ -563,17 +563,17 @@ Partial Public Class Form1
                         E5 = 655 - iOuterRFTonnage(i) * (480 / Capacity(1))
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.LimeGreen, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 389.55D / 100 + 30), E4, CSng((Temp + 1) * 389.55D / 100 + 30), E5)
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 389.55D / 100 + 30), E4, CSng((Left_Curve + 1) * 389.55D / 100 + 30), E5)
                         End If
 
                         y22 = 655 - iCCM(i - 1) * (480 / Capacity(1))
                         y23 = 655 - iCCM(i) * (480 / Capacity(1))
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 389.55D / 100 + 30), y22, CSng((Temp + 1) * 389.55D / 100 + 30), y23)
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 389.55D / 100 + 30), y22, CSng((Left_Curve + 1) * 389.55D / 100 + 30), y23)
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
                     Next i
 
                     If bEnvelope = True Then
@@ -609,9 +609,9 @@ Partial Public Class Form1
                     ' (269 + 1) × 1.948 + 30 ≈ 556, on the column divider at 555. This way 249
                     ' samples fill one 485-unit column exactly, so the start, the step and the
                     ' sample range have to change together.
-                    Temp = 21
-                    ' Left_Env must start at the same value as Temp, or the envelope lines shift
-                    ' sideways against the curves.
+                    Left_Curve = 21
+                    ' Left_Env must start at the same value as Left_Curve, or the envelope lines
+                    ' shift sideways against the curves.
                     Left_Env = 21
 
                     g.DrawLine(Pens.DimGray, 60, 55, 1040, 55)        'Long line across top of all graphs
@@ -683,10 +683,10 @@ Partial Public Class Form1
                             ' The right column adds 515 where the left adds 30. The 485 difference
                             ' equals the column width (555 − 70), so the right curves end near
                             ' 1041, at the right border 1040.
-                            g.DrawLine(Pens.Gray, CSng(Temp * 1948 / 1000 + 30), y6, CSng((Temp + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
-                            g.DrawLine(Pens.Gray, CSng(Temp * 1948 / 1000 + 515), O4, CSng((Temp + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
-                            g.DrawLine(Pens.Gray, CSng(Temp * 1948 / 1000 + 30), y18, CSng((Temp + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
-                            g.DrawLine(Pens.Gray, CSng(Temp * 1948 / 1000 + 515), E4, CSng((Temp + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 1948 / 1000 + 30), y6, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 1948 / 1000 + 515), O4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 1948 / 1000 + 30), y18, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
+                            g.DrawLine(Pens.Gray, CSng(Left_Curve * 1948 / 1000 + 515), E4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
 
                         End If
 
@@ -704,15 +704,15 @@ Partial Public Class Form1
 
 
                         If Color_Print = True Then
-                            g.DrawLine(Pens.Violet, CSng(Temp * 1948 / 1000 + 30), y6, CSng((Temp + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
-                            g.DrawLine(Pens.Cyan, CSng(Temp * 1948 / 1000 + 515), O4, CSng((Temp + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
-                            g.DrawLine(Pens.DodgerBlue, CSng(Temp * 1948 / 1000 + 30), y18, CSng((Temp + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
-                            g.DrawLine(Pens.LimeGreen, CSng(Temp * 1948 / 1000 + 515), E4, CSng((Temp + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
+                            g.DrawLine(Pens.Violet, CSng(Left_Curve * 1948 / 1000 + 30), y6, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
+                            g.DrawLine(Pens.Cyan, CSng(Left_Curve * 1948 / 1000 + 515), O4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
+                            g.DrawLine(Pens.DodgerBlue, CSng(Left_Curve * 1948 / 1000 + 30), y18, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
+                            g.DrawLine(Pens.LimeGreen, CSng(Left_Curve * 1948 / 1000 + 515), E4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
                         Else
-                            g.DrawLine(Pens.Black, CSng(Temp * 1948 / 1000 + 30), y6, CSng((Temp + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
-                            g.DrawLine(Pens.Black, CSng(Temp * 1948 / 1000 + 515), O4, CSng((Temp + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
-                            g.DrawLine(Pens.Black, CSng(Temp * 1948 / 1000 + 30), y18, CSng((Temp + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
-                            g.DrawLine(Pens.Black, CSng(Temp * 1948 / 1000 + 515), E4, CSng((Temp + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 1948 / 1000 + 30), y6, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y7)                'LEFT TOP
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 1948 / 1000 + 515), O4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), O5)      'RIGHT TOP
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 1948 / 1000 + 30), y18, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y19)        'LEFT BOTTOM
+                            g.DrawLine(Pens.Black, CSng(Left_Curve * 1948 / 1000 + 515), E4, CSng((Left_Curve + 1) * 1948 / 1000 + 515), E5)        'RIGHT BOTTOM
                         End If
 
                         ' The reference curve is computed once per row and drawn in both columns
@@ -724,13 +724,13 @@ Partial Public Class Form1
                         y9 = 715 - iCCM(i) * (240 / Capacity(1))
 
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 1948 / 1000 + 30), y20, CSng((Temp + 1) * 1948 / 1000 + 30), y21)      'UPPER LEFT CORNER COMPUTER CYCLE MAP LINE
-                        g.DrawLine(Pens.Red, CSng(Temp * 1948 / 1000 + 515), y20, CSng((Temp + 1) * 1948 / 1000 + 515), y21)    'UPPER RIGHT CORNER COMPUTER CYCLE MAP LINE
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 1948 / 1000 + 30), y20, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y21)      'UPPER LEFT CORNER COMPUTER CYCLE MAP LINE
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 1948 / 1000 + 515), y20, CSng((Left_Curve + 1) * 1948 / 1000 + 515), y21)    'UPPER RIGHT CORNER COMPUTER CYCLE MAP LINE
 
-                        g.DrawLine(Pens.Red, CSng(Temp * 1948 / 1000 + 30), y8, CSng((Temp + 1) * 1948 / 1000 + 30), y9)      'LOWER LEFT CORNER COMPUTER CYCLE MAP LINE
-                        g.DrawLine(Pens.Red, CSng(Temp * 1948 / 1000 + 515), y8, CSng((Temp + 1) * 1948 / 1000 + 515), y9)    'LOWER RIGHT CORNER COMPUTER CYCLE MAP LINE
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 1948 / 1000 + 30), y8, CSng((Left_Curve + 1) * 1948 / 1000 + 30), y9)      'LOWER LEFT CORNER COMPUTER CYCLE MAP LINE
+                        g.DrawLine(Pens.Red, CSng(Left_Curve * 1948 / 1000 + 515), y8, CSng((Left_Curve + 1) * 1948 / 1000 + 515), y9)    'LOWER RIGHT CORNER COMPUTER CYCLE MAP LINE
 
-                        Temp = Temp + 1
+                        Left_Curve = Left_Curve + 1
                     Next i
 
 
