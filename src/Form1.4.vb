@@ -15,9 +15,9 @@ Partial Public Class Form1
     ByVal e As System.Windows.Forms.PaintEventArgs) Handles pbxSignature.Paint
 
         Dim loopindex As Integer
-        ' y, count and dRightPaneOffset are Decimal, and 2.249D and 1.124D are Decimal literals,
+        ' segment, count and dRightPaneOffset are Decimal, and 2.249D and 1.124D are Decimal literals,
         ' so the x products are exact Decimal values until Convert.ToSingle.
-        Dim y, count, dRightPaneOffset As Decimal
+        Dim segment, count, dRightPaneOffset As Decimal
         Dim localGraphicsControl As System.Drawing.Graphics
         ' These pixel variables are shared by all branches and reused for different curves within
         ' one pass. Each pair is computed and drawn before it is overwritten, so reordering the
@@ -32,7 +32,7 @@ Partial Public Class Form1
         Try
             localGraphicsControl = e.Graphics
 
-            y = 0
+            segment = 0
             count = 0
             ' Half of the 560 px grid width. The four-pane branch adds it to x to put the RR and
             ' RF curves, envelopes and the CCM copies in the right column.
@@ -109,9 +109,9 @@ Partial Public Class Form1
                 localGraphicsControl.DrawLine(System.Drawing.Pens.DimGray, 480, 0, 480, 420)
                 localGraphicsControl.DrawLine(System.Drawing.Pens.DimGray, 520, 0, 520, 420)
 
-                ' loopindex only picks samples; y counts segments from 0, so x = y * 2.249 starts
-                ' at the left edge whatever the first index is. 249 segments * 2.249 = 560.0 px,
-                ' the full grid width. Each pass draws from sample loopindex - 1 to loopindex, so
+                ' loopindex only picks samples; segment counts segments from 0, so x = segment *
+                ' 2.249 starts at the left edge whatever the first index is. 249 segments * 2.249 =
+                ' 560.0 px, the full grid width. Each pass draws from sample loopindex - 1 to loopindex, so
                 ' sample 35 is read as the first start point.
                 For loopindex = 36 To 284 Step 1
 
@@ -131,14 +131,14 @@ Partial Public Class Form1
                         iBottom = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayLFTonnage(loopindex)) * (240 / Capacity(1)))) 'GET LF overlay y end
                         iLeft = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRFTonnage(loopindex - 1)) * (240 / Capacity(1)))) 'GET RF overlay y start
                         iMiddle = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRFTonnage(loopindex)) * (240 / Capacity(1)))) 'GET RF overlay y end
-                        ' x runs from y * 2.249 to (y + 1) * 2.249; for y = 10 that is 22.49 to
-                        ' 24.739. Convert.ToSingle keeps the fraction, so consecutive segments
-                        ' share an end point and leave no gaps. The y ends are whole pixels
+                        ' x runs from segment * 2.249 to (segment + 1) * 2.249; for segment = 10 that
+                        ' is 22.49 to 24.739. Convert.ToSingle keeps the fraction, so consecutive
+                        ' segments share an end point and leave no gaps. The y ends are whole pixels
                         ' because they were rounded to Integer above.
-                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iLft), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iRgt))
-                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iMid), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iRight))
-                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iTop), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iBottom))
-                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iLeft), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iMiddle))
+                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iLft), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iRgt))
+                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iMid), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iRight))
+                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iTop), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iBottom))
+                        localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iLeft), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iMiddle))
                     End If
 
                     'draw the OUTER
@@ -153,10 +153,10 @@ Partial Public Class Form1
                     ' Corner colours are LR Violet, RR Cyan, LF DodgerBlue and RF LimeGreen, the
                     ' same in the single-corner views and the four-pane view. These are drawn
                     ' after the Gray overlay so they cover it where the two coincide.
-                    localGraphicsControl.DrawLine(System.Drawing.Pens.Violet, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iLft), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iRgt))
-                    localGraphicsControl.DrawLine(System.Drawing.Pens.Cyan, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iMid), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iRight))
-                    localGraphicsControl.DrawLine(System.Drawing.Pens.DodgerBlue, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iTop), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iBottom))
-                    localGraphicsControl.DrawLine(System.Drawing.Pens.LimeGreen, Convert.ToSingle(y * 2.249D), Convert.ToSingle(iLeft), Convert.ToSingle((y + 1) * 2.249D), Convert.ToSingle(iMiddle))
+                    localGraphicsControl.DrawLine(System.Drawing.Pens.Violet, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iLft), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iRgt))
+                    localGraphicsControl.DrawLine(System.Drawing.Pens.Cyan, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iMid), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iRight))
+                    localGraphicsControl.DrawLine(System.Drawing.Pens.DodgerBlue, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iTop), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iBottom))
+                    localGraphicsControl.DrawLine(System.Drawing.Pens.LimeGreen, Convert.ToSingle(segment * 2.249D), Convert.ToSingle(iLeft), Convert.ToSingle((segment + 1) * 2.249D), Convert.ToSingle(iMiddle))
 
                     'draw the CCM line
                     iCcmLeft = Convert.ToInt32(330 - (iCCM(loopindex - 1) * (240 / Capacity(1))))
@@ -164,14 +164,14 @@ Partial Public Class Form1
                     ' it shares an axis with the corner curves.
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
-                    ' y advances once per segment and is the x position. It is not reset, so after
-                    ' this loop it stands at 249.
-                    y += 1 ' Increment y  
+                    ' segment advances once per segment and gives the x position. It is not reset,
+                    ' so after this loop it stands at 249.
+                    segment += 1 ' Increment segment  
                 Next loopindex
 
                 ' The cursor is drawn only while cmdExitDetailScan is enabled. It is drawn after
@@ -276,9 +276,9 @@ Partial Public Class Form1
                         iCcmLeft = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayTotalTonnage(loopindex - 1)) * (960 / Capacity(0))))
                         iCcmRight = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayTotalTonnage(loopindex)) * (960 / Capacity(0))))
                         localGraphicsControl.DrawLine(Pens.Gray, _
-                                                      Convert.ToSingle(y * 2.249D), _
+                                                      Convert.ToSingle(segment * 2.249D), _
                                                       Convert.ToSingle(iCcmLeft), _
-                                                      Convert.ToSingle((y + 1) * 2.249D), _
+                                                      Convert.ToSingle((segment + 1) * 2.249D), _
                                                       Convert.ToSingle(iCcmRight))
 
                     End If
@@ -289,9 +289,9 @@ Partial Public Class Form1
                     ' The yellow total curve is drawn after its Gray overlay so it covers it where
                     ' they coincide.
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Yellow, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
                     'draw the CCM line
@@ -300,12 +300,12 @@ Partial Public Class Form1
                     ' the yellow curve.
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (960 / Capacity(0))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
-                    y += 1
+                    segment += 1
 
                 Next loopindex
 
@@ -313,9 +313,9 @@ Partial Public Class Form1
                 'draw the ENVELOPES
                 If bEnvelope = True Then
 
-                    ' count restarts x at 0 because y already stands at 249 after the curve loop.
-                    ' Reusing y would put the first envelope point at 249 * 2.249 = 560, past the
-                    ' right edge.
+                    ' count restarts x at 0 because segment already stands at 249 after the curve
+                    ' loop. Reusing segment would put the first envelope point at 249 * 2.249 = 560,
+                    ' past the right edge.
                     For loopindex = 36 To 284 Step 1
 
                         'draw the OUTER ENVELOPE
@@ -436,9 +436,9 @@ Partial Public Class Form1
                         iLft = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayLRTonnage(loopindex - 1)) * (240 / Capacity(1)))) 'GET LR overlay y start
                         iRgt = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayLRTonnage(loopindex)) * (240 / Capacity(1)))) 'GET LR overlay y end
                         localGraphicsControl.DrawLine(Pens.Gray, _
-                                                      Convert.ToSingle(y * 2.249D), _
+                                                      Convert.ToSingle(segment * 2.249D), _
                                                       Convert.ToSingle(iLft), _
-                                                      Convert.ToSingle((y + 1) * 2.249D), _
+                                                      Convert.ToSingle((segment + 1) * 2.249D), _
                                                       Convert.ToSingle(iRgt))
                     End If
 
@@ -448,21 +448,21 @@ Partial Public Class Form1
                     ' when Capacity(1) is 200.
                     iRgt = Convert.ToInt32(330 - (Convert.ToDouble(iOuterLRTonnage(loopindex)) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Violet, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iLft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iRgt))
 
                     'draw the CCM line
                     iCcmLeft = Convert.ToInt32(330 - (iCCM(loopindex - 1) * (240 / Capacity(1))))
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
-                    y += 1
+                    segment += 1
 
                 Next loopindex
 
@@ -470,7 +470,7 @@ Partial Public Class Form1
                 'draw the ENVELOPES
                 If bEnvelope = True Then
 
-                    ' count starts at 0 here for the same reason as in the total view: y has
+                    ' count starts at 0 here for the same reason as in the total view: segment has
                     ' already reached 249.
                     For loopindex = 36 To 284 Step 1
 
@@ -590,9 +590,9 @@ Partial Public Class Form1
                         iMid = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRRTonnage(loopindex - 1)) * (240 / Capacity(1)))) 'GET RR overlay y start
                         iRight = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRRTonnage(loopindex)) * (240 / Capacity(1)))) 'GET RR overlay y end
                         localGraphicsControl.DrawLine(Pens.Gray, _
-                                                      Convert.ToSingle(y * 2.249D), _
+                                                      Convert.ToSingle(segment * 2.249D), _
                                                       Convert.ToSingle(iMid), _
-                                                      Convert.ToSingle((y + 1) * 2.249D), _
+                                                      Convert.ToSingle((segment + 1) * 2.249D), _
                                                       Convert.ToSingle(iRight))
                     End If
 
@@ -600,21 +600,21 @@ Partial Public Class Form1
                     iMid = Convert.ToInt32(330 - (Convert.ToDouble(iOuterRRTonnage(loopindex - 1)) * (240 / Capacity(1))))
                     iRight = Convert.ToInt32(330 - (Convert.ToDouble(iOuterRRTonnage(loopindex)) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Cyan, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iMid), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iRight))
 
                     'draw the CCM line
                     iCcmLeft = Convert.ToInt32(330 - (iCCM(loopindex - 1) * (240 / Capacity(1))))
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
-                    y += 1
+                    segment += 1
 
                 Next loopindex
 
@@ -741,9 +741,9 @@ Partial Public Class Form1
                         iTop = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayLFTonnage(loopindex - 1)) * (240 / Capacity(1)))) 'GET LF overlay y start
                         iBottom = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayLFTonnage(loopindex)) * (240 / Capacity(1)))) 'GET LF overlay y end
                         localGraphicsControl.DrawLine(Pens.Gray, _
-                                                      Convert.ToSingle(y * 2.249D), _
+                                                      Convert.ToSingle(segment * 2.249D), _
                                                       Convert.ToSingle(iTop), _
-                                                      Convert.ToSingle((y + 1) * 2.249D), _
+                                                      Convert.ToSingle((segment + 1) * 2.249D), _
                                                       Convert.ToSingle(iBottom))
 
                     End If
@@ -752,20 +752,20 @@ Partial Public Class Form1
                     iTop = Convert.ToInt32(330 - (Convert.ToDouble(iOuterLFTonnage(loopindex - 1)) * (240 / Capacity(1))))
                     iBottom = Convert.ToInt32(330 - (Convert.ToDouble(iOuterLFTonnage(loopindex)) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.DodgerBlue, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iTop), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iBottom))
 
                     'draw the CCM line
                     iCcmLeft = Convert.ToInt32(330 - (iCCM(loopindex - 1) * (240 / Capacity(1))))
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
-                    y += 1
+                    segment += 1
 
                 Next loopindex
 
@@ -890,9 +890,9 @@ Partial Public Class Form1
                         iTop = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRFTonnage(loopindex - 1)) * (240 / Capacity(1))))
                         iBottom = Convert.ToInt32(330 - (Convert.ToDouble(iOuterOverlayRFTonnage(loopindex)) * (240 / Capacity(1))))
                         localGraphicsControl.DrawLine(Pens.Gray, _
-                                                      Convert.ToSingle(y * 2.249D), _
+                                                      Convert.ToSingle(segment * 2.249D), _
                                              Convert.ToSingle(iTop), _
-                                             Convert.ToSingle((y + 1) * 2.249D), _
+                                             Convert.ToSingle((segment + 1) * 2.249D), _
                                              Convert.ToSingle(iBottom))
 
                     End If
@@ -900,21 +900,21 @@ Partial Public Class Form1
                     iTop = Convert.ToInt32(330 - (Convert.ToDouble(iOuterRFTonnage(loopindex - 1)) * (240 / Capacity(1))))
                     iBottom = Convert.ToInt32(330 - (Convert.ToDouble(iOuterRFTonnage(loopindex)) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.LimeGreen, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iTop), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iBottom))
 
                     'draw the CCM line
                     iCcmLeft = Convert.ToInt32(330 - (iCCM(loopindex - 1) * (240 / Capacity(1))))
                     iCcmRight = Convert.ToInt32(330 - (iCCM(loopindex) * (240 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 2.249D), _
+                                                  Convert.ToSingle(segment * 2.249D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 2.249D), _
+                                                  Convert.ToSingle((segment + 1) * 2.249D), _
                                                   Convert.ToSingle(iCcmRight))
 
-                    y += 1
+                    segment += 1
 
                 Next loopindex
 
@@ -1054,8 +1054,8 @@ Partial Public Class Form1
                 localGraphicsControl.DrawLine(System.Drawing.Pens.DarkSlateGray, 520, 0, 520, 420)
 
 
-                ' Same 249 segments as the single views, but x = y * 1.124. 249 * 1.124 = 279.9,
-                ' so each column fills just under the 280 px offset, and the right-hand curves
+                ' Same 249 segments as the single views, but x = segment * 1.124. 249 * 1.124 =
+                ' 279.9, so each column fills just under the 280 px offset, and the right-hand curves
                 ' start at the white divider.
                 For loopindex = 36 To 284 Step 1
 
@@ -1078,24 +1078,24 @@ Partial Public Class Form1
                         ' Gray overlay copies, one per pane, with the right-hand pair shifted by
                         ' dRightPaneOffset.
                         localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, _
-                                                      Convert.ToSingle(y * 1.124D), _
+                                                      Convert.ToSingle(segment * 1.124D), _
                                                       Convert.ToSingle(iLft), _
-                                                      Convert.ToSingle((y + 1) * 1.124D), _
+                                                      Convert.ToSingle((segment + 1) * 1.124D), _
                                                       Convert.ToSingle(iRgt))
                         localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, _
-                                                      Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                      Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                       Convert.ToSingle(iMid), _
-                                                      Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                      Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                       Convert.ToSingle(iRight))
                         localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, _
-                                                      Convert.ToSingle(y * 1.124D), _
+                                                      Convert.ToSingle(segment * 1.124D), _
                                                       Convert.ToSingle(iTop), _
-                                                      Convert.ToSingle((y + 1) * 1.124D), _
+                                                      Convert.ToSingle((segment + 1) * 1.124D), _
                                                       Convert.ToSingle(iBottom))
                         localGraphicsControl.DrawLine(System.Drawing.Pens.Gray, _
-                                                      Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                      Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                       Convert.ToSingle(iLeft), _
-                                                      Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                      Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                       Convert.ToSingle(iMiddle))
 
                     End If
@@ -1113,26 +1113,26 @@ Partial Public Class Form1
                     ' Each live corner curve goes to its pane: LR upper left, RR upper right, LF
                     ' lower left, RF lower right, in the same colours as the single views.
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Violet, _
-                                                  Convert.ToSingle(y * 1.124D), _
+                                                  Convert.ToSingle(segment * 1.124D), _
                                                   Convert.ToSingle(iLft), _
-                                                  Convert.ToSingle((y + 1) * 1.124D), _
+                                                  Convert.ToSingle((segment + 1) * 1.124D), _
                                                   Convert.ToSingle(iRgt))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Cyan, _
-                                                  Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iMid), _
-                                                  Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iRight))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.DodgerBlue, _
-                                                  Convert.ToSingle(y * 1.124D), _
+                                                  Convert.ToSingle(segment * 1.124D), _
                                                   Convert.ToSingle(iTop), _
-                                                  Convert.ToSingle((y + 1) * 1.124D), _
+                                                  Convert.ToSingle((segment + 1) * 1.124D), _
                                                   Convert.ToSingle(iBottom))
                     ' The RF draw reads iLeft and iMiddle, which are overwritten a few lines below
                     ' for the CCM line.
                     localGraphicsControl.DrawLine(System.Drawing.Pens.LimeGreen, _
-                                                  Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iLeft), _
-                                                  Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iMiddle))
 
                     'draw the CCM line
@@ -1149,28 +1149,28 @@ Partial Public Class Form1
                     iLeft = Convert.ToInt32(375 - (iCCM(loopindex - 1) * (120 / Capacity(1))))
                     iMiddle = Convert.ToInt32(375 - (iCCM(loopindex) * (120 / Capacity(1))))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 1.124D), _
+                                                  Convert.ToSingle(segment * 1.124D), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle((y + 1) * 1.124D), _
+                                                  Convert.ToSingle((segment + 1) * 1.124D), _
                                                   Convert.ToSingle(iCcmRight))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iCcmLeft), _
-                                                  Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iCcmRight))
 
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle(y * 1.124D), _
+                                                  Convert.ToSingle(segment * 1.124D), _
                                                   Convert.ToSingle(iLeft), _
-                                                  Convert.ToSingle((y + 1) * 1.124D), _
+                                                  Convert.ToSingle((segment + 1) * 1.124D), _
                                                   Convert.ToSingle(iMiddle))
                     localGraphicsControl.DrawLine(System.Drawing.Pens.Red, _
-                                                  Convert.ToSingle((y * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle((segment * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iLeft), _
-                                                  Convert.ToSingle(((y + 1) * 1.124D) + dRightPaneOffset), _
+                                                  Convert.ToSingle(((segment + 1) * 1.124D) + dRightPaneOffset), _
                                                   Convert.ToSingle(iMiddle))
-                    ' One y step is 1.124 px in this view.
-                    y += 1
+                    ' One segment step is 1.124 px in this view.
+                    segment += 1
                 Next loopindex
 
 
@@ -1178,7 +1178,7 @@ Partial Public Class Form1
                 If bEnvelope = True Then
 
 
-                    ' count restarts x at 0 because y already stands at 249, and 249 * 1.124 =
+                    ' count restarts x at 0 because segment already stands at 249, and 249 * 1.124 =
                     ' 279.9 would start the envelopes in the right column.
                     For loopindex = 36 To 284 Step 1
 
