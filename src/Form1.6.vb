@@ -84,7 +84,7 @@ Partial Public Class Form1
             ' print-all.
             Select Case pbxSignature.Tag
 
-                ' Case 1 draws all four corners on one shared set of axes, each in its own colour,
+                ' SE_ALL draws all four corners on one shared set of axes, each in its own colour,
                 ' together with the overlay and the reference curve. It draws no envelope,
                 ' whatever bEnvelope says.
                 Case eSENSING_ELEMENTS_GROUP.SE_ALL
@@ -298,8 +298,8 @@ Partial Public Class Form1
                     'TEXT/INFO - WHAT GRAPH IS OF
                     g.DrawString("Corner: TOTAL - Time: " & FileInfo.CreationTime.ToString & " - Filename: " & FileName, New Font("Arial", 12), Brushes.Black, New PointF(100, 25))
 
-                ' Cases 3 to 6 repeat the Case 1 layout for one corner each and keep that corner's
-                ' Case 1 colour (Violet LR, Cyan RR, DodgerBlue LF, LimeGreen RF). A corner
+                ' SE_LR to SE_RF repeat the SE_ALL layout for one corner each and keep that corner's
+                ' SE_ALL colour (Violet LR, Cyan RR, DodgerBlue LF, LimeGreen RF). A corner
                 ' therefore looks the same in every view.
                 Case eSENSING_ELEMENTS_GROUP.SE_LR  'LR LOADS
 
