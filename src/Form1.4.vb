@@ -111,8 +111,8 @@ Partial Public Class Form1
 
                 ' loopindex only picks samples; segment counts segments from 0, so x = segment *
                 ' 2.249 starts at the left edge whatever the first index is. 249 segments * 2.249 =
-                ' 560.0 px, the full grid width. Each pass draws from sample loopindex - 1 to loopindex, so
-                ' sample 35 is read as the first start point.
+                ' 560.0 px, the full grid width. Each pass draws from sample loopindex - 1 to
+                ' loopindex, so sample 35 is read as the first start point.
                 For loopindex = 36 To 284 Step 1
 
                     'draw the other OVERLAY lines
